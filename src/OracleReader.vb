@@ -6,7 +6,7 @@ Imports Microsoft.VisualBasic.Strings
 Public Class OracleReader
     Public Shared Sub ClrReader(ByVal readcount As OracleDecimal)
         'ロジックはこのあたりに実装されていることになってますが
-        Dim cnstr As String = "SELECT * FROM SCOTT.EMP WHERE EMPNO=7369"
+        Dim sql As String = "SELECT * FROM SCOTT.EMP WHERE EMPNO=7369"
         ' Zero or negative counts run the loop no times.
         Dim execount As Integer = readcount
         ' "context connection=true" runs on the calling database session, so this only works when
@@ -16,7 +16,7 @@ Public Class OracleReader
 
             For i As Integer = 1 To execount
 
-                Using cmd As New OracleCommand(cnstr, con)
+                Using cmd As New OracleCommand(sql, con)
 
                     ' データリーダーのインスタンスrdrを生成
                     Using rdr As OracleDataReader = cmd.ExecuteReader()
